@@ -6,7 +6,7 @@ Imports System.Net
 Public Class Form1
     Public ReadOnly Property Attachments As IList
 
-    Dim url as String = "https://registrazioni.example/ok_geomappa/login.txt"
+    Dim url as String = ServerWeb & "/ok_geomappa/login.txt"
     Public FileTXT As String
     Public NumeroSerialeDisco As String
     Public Password As String
@@ -107,7 +107,7 @@ Public Class Form1
 
         Utente = ""
         Dim x As Integer
-        url = "https://registrazioni.example/ok_geomappa/xyz.txt"
+        url = ServerWeb & "/ok_geomappa/xyz.txt"
         ' Leggi il contenuto del file di testo da Internet
         Using client As New WebClient()
             Try
@@ -126,7 +126,7 @@ Public Class Form1
         Utente = TEMP
         FileTXT += testo
         My.Computer.FileSystem.WriteAllText(CartellaOK_Geo + "\TEMP\login.txt", FileTXT, False, System.Text.Encoding.ASCII) 'Crea il file per mandarlo su FTP
-        Dim ftpServer As String = "ftp://registrazioni.example/OK_GeoMappa"
+        Dim ftpServer As String = ServerFtp & "/OK_GeoMappa"
         Dim ftpUsername As String = "<FTP_USERNAME>"
         Dim ftpPassword As String = Utente
         Dim filePath As String = CartellaOK_Geo + "\TEMP\login.txt"
@@ -143,7 +143,7 @@ Public Class Form1
         FileTXT = str
         filePath = CartellaOK_Geo + "\TEMP\" + TextBox13.Text + ".txt"
         My.Computer.FileSystem.WriteAllText(filePath, FileTXT, False, System.Text.Encoding.ASCII)
-        ftpServer = "ftp://registrazioni.example/RETE/UTE"
+        ftpServer = ServerFtp & "/RETE/UTE"
         UploadFile(filePath, ftpServer, ftpUsername, ftpPassword)
         MessageBox.Show("Benvenuto nel mondo di OK_GeoMappa!" + vbCrLf + vbCrLf + "Ora sei registrato!")
         TornaAGeomappa()
@@ -165,7 +165,7 @@ Public Class Form1
     Public Sub Inviomail()
 
         Dim email As New MailMessage()
-        Dim output As New SmtpClient("smtp.libero.it")
+        Dim output As New SmtpClient(ServerPosta)
 
         email = New MailMessage
 

@@ -7,6 +7,26 @@ Module Module1
         End Get
     End Property
 
+    ' Il server delle registrazioni (web per leggere, FTP per scrivere) e quello della posta;
+    ' le variabili d'ambiente li possono cambiare
+    Public ReadOnly Property ServerWeb As String
+        Get
+            Return If(Environment.GetEnvironmentVariable("REGISTRAZIONI_WEB"), "https://registrazioni.example")
+        End Get
+    End Property
+
+    Public ReadOnly Property ServerFtp As String
+        Get
+            Return If(Environment.GetEnvironmentVariable("REGISTRAZIONI_FTP"), "ftp://registrazioni.example")
+        End Get
+    End Property
+
+    Public ReadOnly Property ServerPosta As String
+        Get
+            Return If(Environment.GetEnvironmentVariable("SERVER_POSTA"), "smtp.libero.it")
+        End Get
+    End Property
+
     ' Crea la cartella OK_Geo, con le sottocartelle usate dalla registrazione, dove mancano
     Public Sub CreaCartellaOK_Geo()
         IO.Directory.CreateDirectory(IO.Path.Combine(CartellaOK_Geo, "risorse", "login"))

@@ -5,6 +5,11 @@ Friend Class Finestra
     Public ReadOnly Messaggi As New List(Of String)
     Public Form As ModuloDiContatto.Form1
 
+    Shared Sub New()
+        ' One process holds many windows here, each leaving its downloads open
+        Net.ServicePointManager.DefaultConnectionLimit = 1000
+    End Sub
+
     Public Shared Function Esegui(corpo As Action(Of Finestra)) As Finestra
         Dim finestra As New Finestra()
         Dim errore As Exception = Nothing
@@ -40,6 +45,23 @@ Friend Class Finestra
             End If
         Next
     End Sub
+
+    ' A folder of its own as the stand-in's drive folder, with one subfolder for each name: D:, E:, ...
+    Public Shared Sub Dischi(ParamArray nomi As String())
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "ModuloDiContatto.dischi." & Guid.NewGuid().ToString("N"))
+        For Each nome As String In nomi
+            Directory.CreateDirectory(Path.Combine(cartella, nome))
+        Next
+        Environment.SetEnvironmentVariable("SCRIPTING_DRIVES", cartella)
+    End Sub
+
+    Public Shared Function Attendi(condizione As Func(Of Boolean)) As Boolean
+        Dim limite As Date = Now.AddSeconds(20)
+        Do Until condizione() OrElse Now > limite
+            Threading.Thread.Sleep(100)
+        Loop
+        Return condizione()
+    End Function
 
     ' Raises a control's event as a click or a press of the title bar's button would
     Public Shared Sub Solleva(controllo As Object, evento As String, argomenti As EventArgs)

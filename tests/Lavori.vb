@@ -1,18 +1,9 @@
 ' One test for each job of the window, run as a user runs it.
 Public Class Lavori
 
-    ' A folder of its own as the stand-in's drive folder, with one subfolder for each name: D:, E:, ...
-    Private Shared Sub Dischi(ParamArray nomi As String())
-        Dim cartella As String = Path.Combine(Path.GetTempPath(), "ModuloDiContatto.dischi." & Guid.NewGuid().ToString("N"))
-        For Each nome As String In nomi
-            Directory.CreateDirectory(Path.Combine(cartella, nome))
-        Next
-        Environment.SetEnvironmentVariable("SCRIPTING_DRIVES", cartella)
-    End Sub
-
     <Fact>
     Public Sub AvvioElencaIDischiMenoIlPrimo()
-        Dischi("BETA", "ALFA")
+        Finestra.Dischi("BETA", "ALFA")
         Finestra.Esegui(
             Sub(f)
                 Assert.Equal({"D:\ALFA", "E:\BETA"}, f.Form.ListBox1.Items.Cast(Of String)())
@@ -22,7 +13,7 @@ Public Class Lavori
 
     <Fact>
     Public Sub SceltaDelDiscoDaCodiceUtenteESeriale()
-        Dischi("ALFA", "BETA")
+        Finestra.Dischi("ALFA", "BETA")
         Finestra.Esegui(
             Sub(f)
                 Dim fso As Object = CreateObject("Scripting.FileSystemObject")
@@ -58,9 +49,12 @@ Public Class Lavori
     Public Sub TornaAGeomappaAvviaIlProgrammaEChiude()
         Dim registro As String = Path.Combine(Path.GetDirectoryName(GetType(ModuloDiContatto.Form1).Assembly.Location), "OK_GeoMappa.log")
         File.Delete(registro)
-        Dim f As Finestra = Finestra.Esegui(Sub(x) x.Form.ToolStripButton3.PerformClick())
-        Assert.True(f.Form.IsDisposed)
-        Assert.True(Attendi(Function() File.Exists(registro)), String.Join("/", f.Messaggi))
+        Finestra.Esegui(
+            Sub(x)
+                x.Form.ToolStripButton3.PerformClick()
+                Assert.True(x.Form.IsDisposed)
+            End Sub)
+        Assert.True(Finestra.Attendi(Function() File.Exists(registro)), "OK_GeoMappa non avviato")
     End Sub
 
     <Fact>
@@ -92,13 +86,5 @@ Public Class Lavori
         Dim f As Finestra = Finestra.Esegui(Sub(x) x.Form.ToolStripButton4.PerformClick())
         Assert.Matches("^ \S.* " & Today.Year & ".* ore \d\d,\d\d$", f.Messaggi.Last())
     End Sub
-
-    Friend Shared Function Attendi(condizione As Func(Of Boolean)) As Boolean
-        Dim limite As Date = Now.AddSeconds(20)
-        Do Until condizione() OrElse Now > limite
-            Threading.Thread.Sleep(100)
-        Loop
-        Return condizione()
-    End Function
 
 End Class
