@@ -26,7 +26,7 @@ Friend Class Finestra
                     Catch ex As Exception
                         errore = ex
                     Finally
-                        finestra.Form.Dispose()
+                        finestra.Form?.Dispose()
                     End Try
                 End Using
             End Sub)
@@ -63,7 +63,7 @@ Friend Class Finestra
         Return condizione()
     End Function
 
-    ' Raises a control's event as a click or a press of the title bar's button would
+    ' Raises a form's event as a press of the title bar's ? button would
     Public Shared Sub Solleva(controllo As Object, evento As String, argomenti As EventArgs)
         controllo.GetType().GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(controllo, {argomenti})
     End Sub
