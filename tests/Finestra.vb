@@ -5,6 +5,9 @@ Friend Class Finestra
     Public ReadOnly Messaggi As New List(Of String)
     Public Form As ModuloDiContatto.Form1
 
+    ' Where the stand-in of the main program notes that it was started, beside the program
+    Public Shared ReadOnly RegistroGeoMappa As String = Path.Combine(Path.GetDirectoryName(GetType(ModuloDiContatto.Form1).Assembly.Location), "OK_GeoMappa.log")
+
     Shared Sub New()
         ' One process holds many windows here, each leaving its downloads open
         Net.ServicePointManager.DefaultConnectionLimit = 1000

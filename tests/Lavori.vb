@@ -20,12 +20,13 @@ Public Class Lavori
                 f.Form.ListBox1.SelectedIndex = 0
                 Assert.Equal("414C4641", f.Form.TextBox1.Text)
                 Dim seriale As String = Hex(fso.GetDrive("D:").SerialNumber)
-                Assert.Equal(Mid(seriale, 1, 4) & "-" & Mid(seriale, 5), f.Form.TextBox13.Text)
+                seriale = Mid(seriale, 1, 4) & "-" & Mid(seriale, 5)
+                Assert.Equal(seriale, f.Form.TextBox13.Text)
                 Assert.Equal("Avvia la Registrazione", f.Form.Button2.Text)
                 Assert.True(f.Form.Button2.Enabled)
                 f.Form.ListBox1.SelectedIndex = 1
                 Assert.Equal("42455441", f.Form.TextBox1.Text)
-                Assert.NotEqual(Mid(seriale, 1, 4) & "-" & Mid(seriale, 5), f.Form.TextBox13.Text)
+                Assert.NotEqual(seriale, f.Form.TextBox13.Text)
             End Sub)
     End Sub
 
@@ -47,14 +48,13 @@ Public Class Lavori
 
     <Fact>
     Public Sub TornaAGeomappaAvviaIlProgrammaEChiude()
-        Dim registro As String = Path.Combine(Path.GetDirectoryName(GetType(ModuloDiContatto.Form1).Assembly.Location), "OK_GeoMappa.log")
-        File.Delete(registro)
+        File.Delete(Finestra.RegistroGeoMappa)
         Finestra.Esegui(
             Sub(x)
                 x.Form.ToolStripButton3.PerformClick()
                 Assert.True(x.Form.IsDisposed)
             End Sub)
-        Assert.True(Finestra.Attendi(Function() File.Exists(registro)), "OK_GeoMappa non avviato")
+        Assert.True(Finestra.Attendi(Function() File.Exists(Finestra.RegistroGeoMappa)), "OK_GeoMappa non avviato")
     End Sub
 
     <Fact>

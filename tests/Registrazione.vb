@@ -33,8 +33,7 @@ Public Class Registrazione
         ModuloDiContatto.CreaCartellaOK_Geo()
         Dim vecchio As String = Path.Combine(ModuloDiContatto.CartellaOK_Geo, "risorse", "login", "vecchio.txt")
         File.WriteAllText(vecchio, "")
-        Dim registro As String = Path.Combine(Path.GetDirectoryName(GetType(ModuloDiContatto.Form1).Assembly.Location), "OK_GeoMappa.log")
-        File.Delete(registro)
+        File.Delete(Finestra.RegistroGeoMappa)
         Dim prima As String = File.ReadAllText(Elenco)
         Dim campi As String = Nothing, codice As String = Nothing, seriale As String = Nothing
         Dim f As Finestra = Finestra.Esegui(
@@ -53,7 +52,7 @@ Public Class Registrazione
         Assert.Matches("^ \S.* ore \d\d,\d\d " & codice & "_" & seriale & vbCrLf & "$", dopo.Substring(prima.Length))
         Assert.Equal(String.Concat(campi.Select(Function(c) Hex(Asc(c)))), File.ReadAllText(Path.Combine(Utenti, seriale & ".txt")))
         Assert.False(File.Exists(vecchio))
-        Assert.True(Finestra.Attendi(Function() File.Exists(registro)), "OK_GeoMappa non avviato")
+        Assert.True(Finestra.Attendi(Function() File.Exists(Finestra.RegistroGeoMappa)), "OK_GeoMappa non avviato")
     End Sub
 
     <Fact>
