@@ -175,12 +175,17 @@ Public Class Form1
         email.Body = "messaggio"
 
         Dim myFile As String = "c:\modulodicontatto.txt"
-        email.Attachments.Add(New Attachment(myFile))
+        Try
+            email.Attachments.Add(New Attachment(myFile))
 
-        output.EnableSsl = True
-        output.Port = 587
-        output.Credentials = New System.Net.NetworkCredential("mittente@mail.example", "<SMTP_PASSWORD>")
-        output.Send(email)
+            output.EnableSsl = True
+            output.Port = 587
+            output.Credentials = New System.Net.NetworkCredential("mittente@mail.example", "<SMTP_PASSWORD>")
+            output.Send(email)
+        Finally
+            email.Dispose()
+            output.Dispose()
+        End Try
 
         MsgBox("INVIATA")
 
