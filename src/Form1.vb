@@ -97,6 +97,11 @@ Public Class Form1
                 Exit Sub
             End If
         End If
+        ' Senza l'elenco scaricato all'avvio, il login.txt del server resterebbe con la sola nuova riga
+        If FileTXT Is Nothing Then
+            MsgBox("Registrazione Fallita!")
+            Exit Sub
+        End If
 
         CreaCartellaOK_Geo()
         Utente = TextBox1.Text

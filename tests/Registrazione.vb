@@ -80,6 +80,7 @@ Public Class Registrazione
     <Fact>
     Public Sub ServerGiuAllAvvio()
         Finestra.Dischi("ALFA")
+        Dim prima As String = File.ReadAllText(Elenco)
         Dim web As String = Environment.GetEnvironmentVariable("REGISTRAZIONI_WEB")
         Environment.SetEnvironmentVariable("REGISTRAZIONI_WEB", "http://127.0.0.1:1")
         Try
@@ -88,8 +89,15 @@ Public Class Registrazione
                     Assert.True(x.Form.Visible)
                     Assert.Empty(x.Form.ListBox2.Items)
                     Assert.Equal({"D:\ALFA"}, x.Form.ListBox1.Items.Cast(Of String)())
+                    ' The server is back when the user registers: the list it holds stays whole
+                    Environment.SetEnvironmentVariable("REGISTRAZIONI_WEB", web)
+                    x.Form.ListBox1.SelectedIndex = 0
+                    Compila(x)
+                    x.Form.Button2.PerformClick()
                 End Sub)
-            Assert.StartsWith("Errore durante il download del file di testo: ", f.Messaggi.Single())
+            Assert.StartsWith("Errore durante il download del file di testo: ", f.Messaggi.First())
+            Assert.Equal("Registrazione Fallita!", f.Messaggi.Last())
+            Assert.Equal(prima, File.ReadAllText(Elenco))
         Finally
             Environment.SetEnvironmentVariable("REGISTRAZIONI_WEB", web)
         End Try
