@@ -226,7 +226,7 @@ Public Class Form1
         Button2.Enabled = True
         Button2.Text = "Avvia la Registrazione"
         For x = 0 To ListBox2.Items.Count - 1
-            If InStr(ListBox2.Items(x), TEMP) > 0 Then
+            If InStr(ListBox2.Items(x), " " & TEMP & "_") > 0 Then
                 Button2.Text = "Sei già registrato!"
                 Button2.Enabled = False
             End If

@@ -17,12 +17,15 @@ Public Class Registrazione
 
     <Fact>
     Public Sub DiscoGiaRegistrato()
-        Finestra.Dischi("CHIAVETTA")
+        Finestra.Dischi("CHIAVETTA", "USB")
         Finestra.Esegui(
             Sub(f)
                 f.Form.ListBox1.SelectedIndex = 0
                 Assert.Equal("Sei già registrato!", f.Form.Button2.Text)
                 Assert.False(f.Form.Button2.Enabled)
+                ' USB's code is only the start of USB12's, which is registered
+                f.Form.ListBox1.SelectedIndex = 1
+                Assert.Equal("Avvia la Registrazione", f.Form.Button2.Text)
             End Sub)
     End Sub
 
