@@ -16,8 +16,9 @@ Public Class Form1
         Using client As New WebClient()
             Try
                 ' Scarica il file di testo da Internet
-                Dim stream As IO.Stream = client.OpenRead(url)
-                FileTXT = New IO.StreamReader(stream).ReadToEnd()
+                Using stream As IO.Stream = client.OpenRead(url)
+                    FileTXT = New IO.StreamReader(stream).ReadToEnd()
+                End Using
 
             Catch ex As Exception
                 MessageBox.Show($"Errore durante il download del file di testo: {ex.Message}")
@@ -117,8 +118,9 @@ Public Class Form1
         Using client As New WebClient()
             Try
                 ' Scarica il file di testo da Internet
-                Dim stream As IO.Stream = client.OpenRead(url)
-                Utente = New IO.StreamReader(stream).ReadToEnd()
+                Using stream As IO.Stream = client.OpenRead(url)
+                    Utente = New IO.StreamReader(stream).ReadToEnd()
+                End Using
 
             Catch ex As Exception
                 MessageBox.Show($"Errore durante il download del file di testo: {ex.Message}")

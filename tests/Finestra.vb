@@ -8,11 +8,6 @@ Friend Class Finestra
     ' Where the stand-in of the main program notes that it was started, beside the program
     Public Shared ReadOnly RegistroGeoMappa As String = Path.Combine(Path.GetDirectoryName(GetType(ModuloDiContatto.Form1).Assembly.Location), "OK_GeoMappa.log")
 
-    Shared Sub New()
-        ' One process holds many windows here, each leaving its downloads open
-        Net.ServicePointManager.DefaultConnectionLimit = 1000
-    End Sub
-
     Public Shared Function Esegui(corpo As Action(Of Finestra)) As Finestra
         Dim finestra As New Finestra()
         Dim errore As Exception = Nothing
