@@ -37,26 +37,26 @@ Public Class Form1
     End Sub
 
     Public Function GetDriveSerialNumber() As String
-        Dim hEx As String
-        Dim unit As Long
+        Dim serialeHex As String
+        Dim seriale As Long
         Dim fso As Object = CreateObject("Scripting.FileSystemObject")
-        Dim num As Object = fso.GetDrive(fso.GetDriveName(Mid(ListBox1.Items(ListBox1.SelectedIndex), 1, 2)))
+        Dim disco As Object = fso.GetDrive(fso.GetDriveName(Mid(ListBox1.Items(ListBox1.SelectedIndex), 1, 2)))
 
-        With num
+        With disco
             If .IsReady() Then
-                unit = .SerialNumber
+                seriale = .SerialNumber
             Else
-                unit = -1
+                seriale = -1
             End If
         End With
 
-        num = Nothing
+        disco = Nothing
         fso = Nothing
 
-        hEx = VB.Hex(unit)
-        NumeroSerialeDisco = Mid(hEx, 1, 4) & "-" & Mid(hEx, 5)
+        serialeHex = VB.Hex(seriale)
+        NumeroSerialeDisco = Mid(serialeHex, 1, 4) & "-" & Mid(serialeHex, 5)
 
-        Return hEx
+        Return serialeHex
     End Function
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
