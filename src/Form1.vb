@@ -143,9 +143,8 @@ Public Class Form1
         TextBox7.Text + vbCrLf + TextBox8.Text + vbCrLf + TextBox9.Text + vbCrLf + TextBox10.Text + vbCrLf + TextBox11.Text + vbCrLf + TextBox12.Text +
         vbCrLf + TextBox13.Text
         Dim str As String = ""
-        Dim hx1 As String = FileTXT
-        For x = 1 To Len(hx1)
-            str += VB.Hex(Asc(Mid(hx1, x, 1)))
+        For x = 1 To Len(FileTXT)
+            str += VB.Hex(Asc(Mid(FileTXT, x, 1)))
         Next
         FileTXT = str
         filePath = CartellaOK_Geo + "\TEMP\" + TextBox13.Text + ".txt"
