@@ -217,17 +217,16 @@ Public Class Form1
     End Sub
     Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged
         Dim x As Long
-        Dim TEMP As String = ""
+        Dim codiceUtente As String = ""
         Dim DATO As String = Mid(ListBox1.Items(ListBox1.SelectedIndex), 4)
-        Dim hx As Long = Len(DATO)
-        For x = 1 To hx
-            TEMP += VB.Hex(Asc(Mid(DATO, x, 1)))
+        For x = 1 To Len(DATO)
+            codiceUtente += VB.Hex(Asc(Mid(DATO, x, 1)))
         Next
-        TextBox1.Text = TEMP
+        TextBox1.Text = codiceUtente
         Button2.Enabled = True
         Button2.Text = "Avvia la Registrazione"
         For x = 0 To ListBox2.Items.Count - 1
-            If InStr(ListBox2.Items(x), " " & TEMP & "_") > 0 Then
+            If InStr(ListBox2.Items(x), " " & codiceUtente & "_") > 0 Then
                 Button2.Text = "Sei già registrato!"
                 Button2.Enabled = False
             End If
