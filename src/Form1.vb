@@ -173,8 +173,6 @@ Public Class Form1
         Dim email As New MailMessage()
         Dim output As New SmtpClient(ServerPosta)
 
-        email = New MailMessage
-
         email.From = New MailAddress("mittente@mail.example")
         email.To.Add("info@registrazioni.example")
         email.Subject = "prova email"
