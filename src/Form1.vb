@@ -237,7 +237,7 @@ Public Class Form1
         MostraVersione()
     End Sub
 
-    Private Sub ToolStripButton2_Click_1(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
+    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
         Dim t As String = StrReverse("<PASSWORD>")
         Clipboard.SetText(t)
         MsgBox(t)
