@@ -27,7 +27,7 @@ Public Class Form1
 
         Dim righe As Object = VB.Split(FileTXT, vbCrLf)
         For z As Long = 0 To UBound(righe) - 1
-            ListBox2.Items.Add((righe(z)))
+            ListBox2.Items.Add(righe(z))
         Next
         
         LeggiDati()
